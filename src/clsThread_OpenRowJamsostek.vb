@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Calls the payroll service's OpenRowJamsostek on a worker thread and hands the result to the form,
-''' Nothing when the call failed. It always ends with finish set, so the form's wait loop ends.
+''' Nothing when the call failed, with the error in Failure. It always ends with finish set, so the
+''' form's wait loop ends.
 ''' </summary>
 Public Class clsThread_OpenRowJamsostek
 
@@ -17,6 +18,7 @@ Public Class clsThread_OpenRowJamsostek
     Private mProxyPort As Integer
     Private mUserName As String
     Private mPassword As String
+    Public Failure As Exception
 
     Public Sub New(ByVal ds As DataSet, ByVal url As String, ByVal form As uiJamsostekEmployee, ByVal start_month As String, ByVal end_month As String, _
                    ByVal year As String, ByVal channel_id As String, ByVal flag As Integer, ByVal proxy As Boolean, ByVal proxyip As String, _
@@ -47,6 +49,7 @@ Public Class clsThread_OpenRowJamsostek
             mDataset = ws.OpenRowJamsostek(mChannel, mStartMonth, mEndMonth, mYear, mFlag)
         Catch ex As Exception
             mDataset = Nothing
+            Failure = ex
         Finally
             mForm.ReceiveThread(mDataset, True, False)
         End Try

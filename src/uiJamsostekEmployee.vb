@@ -50,6 +50,7 @@ Public Class uiJamsostekEmployee
                 ' Both flags return to their starting values so the next call waits again instead
                 ' of leaving the loop at once.
                 finish = False
+                If Not thread.Failure Is Nothing Then Throw thread.Failure
 
                 ' With no result, the empty table is used and the report gets zero rows.
                 If Not mdataset Is Nothing Then
@@ -88,6 +89,7 @@ Public Class uiJamsostekEmployee
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rptparam, rptparam2})
 
         Catch ex As Exception
+            Throw
         Finally
             ' Runs on success or failure, so the loading form is always hidden.
             fLoadingIndicator.Hide()

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Base of the report forms. A derived form names its report definition and data source and
-''' overrides RetrieveReport; Preview shows the rows it returns. The host sets the service and
-''' proxy fields before the form shows.
+''' overrides RetrieveReport; Preview shows the rows it returns, or the error it raises. The host
+''' sets the service and proxy fields before the form shows.
 ''' </summary>
 Public Class uiRptBase
 
@@ -30,7 +30,13 @@ Public Class uiRptBase
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         ' The definition is set first, because RetrieveReport sets its parameters.
         objReportViewer.LocalReport.ReportEmbeddedResource = rptRdlcName
-        Dim rows As ArrayList = RetrieveReport()
+        Dim rows As ArrayList
+        Try
+            rows = RetrieveReport()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return
+        End Try
         objReportViewer.LocalReport.DataSources.Clear()
         objReportViewer.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource(DataSourceName, rows))
         objReportViewer.RefreshReport()

@@ -85,9 +85,9 @@ Public Class ReportScreenTests
     End Sub
 
     <Fact>
-    Public Sub RetrieveReportReturnsNoRowsWhenTheServiceIsDown()
+    Public Sub RetrieveReportRaisesTheErrorWhenTheServiceIsDown()
         Using ui As uiJamsostekEmployee = ReportScreen("http://127.0.0.1:1/wsSlipGaji02.asmx")
-            Assert.Empty(ui.RetrieveReport())
+            Assert.ThrowsAny(Of Exception)(Function() ui.RetrieveReport())
         End Using
     End Sub
 
