@@ -114,8 +114,8 @@ Public Class uiJamsostekEmployee
     Dim tbl_MstStartMonth As DataTable
     Dim tbl_MstEndMonth As DataTable
 
-    Private Sub uijamsostekEmployee_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim chk As Integer
+    Private Sub uiJamsostekEmployee_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim intyear As Integer
         rptRdlcName = "HRDJAMSOSTEKRPTWS.rptJamsostekEmployee.rdlc"
         DataSourceName = "HRDJAMSOSTEKRPTWS_DataSource_clsJamsostek"
         wsDataset.Url = ServiceUrl
@@ -129,8 +129,8 @@ Public Class uiJamsostekEmployee
 
         obj_tahun.Items.Clear()
         ' Offers every year from 2010 up to next year, inclusive.
-        For chk = 2010 To Date.Now.Year + 1
-            obj_tahun.Items.Add(chk)
+        For intyear = 2010 To Date.Now.Year + 1
+            obj_tahun.Items.Add(intyear)
         Next
     End Sub
 
