@@ -15,11 +15,11 @@ Public Class uiJamsostekEmployee
         Dim ary As New ArrayList
         Dim mdatasetthread As New DataSet
         Dim dv As DataView
-        Dim clschild As New HRDJAMSOSTEKRPTWS.DataSource.clsJamsostek
+        Dim clschild As HRDJAMSOSTEKRPTWS.DataSource.clsJamsostek
         Dim strFilter As String
         Dim intindex As Integer
-        Dim rptparam As New Microsoft.Reporting.WinForms.ReportParameter()
-        Dim rptparam2 As New Microsoft.Reporting.WinForms.ReportParameter()
+        Dim rptparam As Microsoft.Reporting.WinForms.ReportParameter
+        Dim rptparam2 As Microsoft.Reporting.WinForms.ReportParameter
         Dim dtDataSource As New DataTable
         strFilter = ""
 
@@ -88,8 +88,6 @@ Public Class uiJamsostekEmployee
             rptparam2 = New Microsoft.Reporting.WinForms.ReportParameter("periode", obj_start_bulan.Text & " to " & obj_end_bulan.Text & " " & obj_tahun.Text)
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rptparam, rptparam2})
 
-        Catch ex As Exception
-            Throw
         Finally
             ' Runs on success or failure, so the loading form is always hidden.
             fLoadingIndicator.Hide()
