@@ -42,9 +42,9 @@ Public Class dlgBase
     Public Function OpenDialog(ByVal owner As IWin32Window, ByVal ui As Object, ByVal channel_id As String) As Object
 
         Me.mChannel_id = channel_id
-        ' The owner must be a uiBase or this cast throws. It also has to be set before DSN is read
+        ' The owner must be a uiBase or this assignment throws. It also has to be set before DSN is read
         ' on the next line.
-        Me.frmUI = CType(owner, uiBase)
+        Me.frmUI = owner
         mDSN = mFrmUi.DSN
 
         Me.ShowDialog(owner)
